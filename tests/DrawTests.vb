@@ -57,4 +57,52 @@ Public Class DrawTests
         Assert.Contains("TRANSFORM TYPE SCALEALL" & vbLf & "TRANSFORM SCALEVALUE 2.5" & vbLf & "TRANSFORM PATTERN 'TEXT'", Printed)
         Assert.EndsWith("EDIT PATTERN 'TEXT'" & vbLf & "MERGE" & vbLf & "DIALOGS MESSAGE ON" & vbLf, Printed)
     End Sub
+
+    <Fact>
+    Public Sub ASecondDrawNamesThePatternText_1()
+        Dim Printed As String = Draw("A", "1", Draws:=2)
+
+        Assert.Contains("CREATE PATTERN 'TEXT_1'", Printed)
+        Assert.Single(Printed.Split({vbLf}, StringSplitOptions.None), Function(Line) Line = "CREATE PATTERN 'TEXT'")
+    End Sub
+
+    ' "AB" over "C" with line spacing 1.5: top left starts at X 0, line one at Y -1, line two at
+    ' -(1.5 + 2); bottom right starts minus the width of "AB" (1.667), line one at 1.5 + 1, line two at 0.
+    <Theory>
+    <InlineData("TL", "0", "-1", "-3.5")>
+    <InlineData("BR", "-1.667", "2.5", "0")>
+    Public Sub AlignmentPlacesBothLines(Alignment As String, X As String, Y1 As String, Y2 As String)
+        Dim Printed As String = Draw("AB", "C", Alignment, Spacing:=1.5D)
+
+        Assert.Contains(Insert("TEXT", "A", X, Y1), Printed)
+        Assert.Contains(Insert("TEXT", "C", X, Y2), Printed)
+    End Sub
+
+    <Fact>
+    Public Sub TheActiveWorkplaneIsLeftWhileBuildingThenAppliedToThePattern()
+        Environment.SetEnvironmentVariable("PMILL_WORKPLANE", "Top")
+        Dim Printed As String
+        Try
+            Printed = Draw("A", "1")
+        Finally
+            Environment.SetEnvironmentVariable("PMILL_WORKPLANE", Nothing)
+        End Try
+
+        Assert.True(Printed.IndexOf("DEACTIVATE WORKPLANE") < Printed.IndexOf("CREATE PATTERN 'TEXT'"))
+        Assert.Contains("TRANSFORM PATTERN 'TEXT'" & vbLf & "ACTIVATE WORKPLANE 'Top'" & vbLf &
+                        "TRANSFORM RESET TRANSFORM TYPE WORKPLANE TRANSFORM PATTERN 'TEXT'", Printed)
+        Assert.DoesNotContain(vbLf & "ACTIVATE WORKPLANE", Draw("A", "1"))
+    End Sub
+
+    ' Lower case uses the capitals' outlines, '/' is Slash, and a space inserts nothing but still
+    ' takes its unit, so "a b" puts B at X 2.
+    <Fact>
+    Public Sub CharactersMapToTheirLibraryFiles()
+        Dim Printed As String = Draw("a b", "/", "TL")
+
+        Assert.Contains(Insert("TEXT", "A", "0", "-1"), Printed)
+        Assert.Contains(Insert("TEXT", "B", "2", "-1"), Printed)
+        Assert.Contains(Insert("TEXT", "Slash", "0", "-3"), Printed)
+        Assert.Equal(3, Inserts(Printed))
+    End Sub
 End Class
