@@ -3,7 +3,7 @@ Module Alphabet
     ' uses the capitals' outlines; a character the library lacks gives its own text, so that
     ' InsetFileIntoPattern warns about it.
     Public Function GetFileChar(ByVal Character As Char) As String
-        If Char.IsLetter(Character) Then Return Char.ToUpper(Character)
+        If Char.IsLetter(Character) Then Return Char.ToUpperInvariant(Character)
         Select Case Character
             Case "-"c : Return "Dash"
             Case "."c : Return "Dot"

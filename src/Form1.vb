@@ -126,7 +126,7 @@ Public Class Form1
         "DRAW PATTERN '" & TextName & "'" & vbNewLine & _
         "TRANSFORM RESET" & vbNewLine & _
         "TRANSFORM TYPE SCALEALL" & vbNewLine & _
-        "TRANSFORM SCALEVALUE " & CharHeight & vbNewLine & _
+        "TRANSFORM SCALEVALUE " & CharHeight.ToString(Globalization.CultureInfo.InvariantCulture) & vbNewLine & _
         "TRANSFORM PATTERN '" & TextName & "'")
 
         ' A Nothing or empty name skips this, since VB compares Nothing to a string as "".

@@ -25,8 +25,8 @@ Module PowerMILLFunctions
         ' caller's offsets.
         If FileChar <> "" And FileChar <> " " Then
             pmill.DoCommand("EDIT PATTERN '" & PatternName & "' INSERT FILE" & vbCrLf & Chr(34) & strFileName & Chr(34) &
-                            vbCrLf & "TRANSFORM RESET" & vbCrLf & "TRANSFORM MOVEX " & xOffset &
-                            vbCrLf & "TRANSFORM MOVEY " & yOffset &
+                            vbCrLf & "TRANSFORM RESET" & vbCrLf & "TRANSFORM MOVEX " & xOffset.ToString(Globalization.CultureInfo.InvariantCulture) &
+                            vbCrLf & "TRANSFORM MOVEY " & yOffset.ToString(Globalization.CultureInfo.InvariantCulture) &
                             vbCrLf & "TRANSFORM PATTERN '" & PatternName & "'")
         End If
     End Sub

@@ -58,6 +58,23 @@ Public Class DrawTests
         Assert.EndsWith("EDIT PATTERN 'TEXT'" & vbLf & "MERGE" & vbLf & "DIALOGS MESSAGE ON" & vbLf, Printed)
     End Sub
 
+    ' Under a decimal-comma locale (Turkish), numbers still go out with a point and "i" still
+    ' uses I's outline: one character is 0.667 wide, so X is -0.3335.
+    <Fact>
+    Public Sub DrawWritesTheSameCommandsUnderAnyLocale()
+        Dim Before As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("tr-TR")
+        Dim Printed As String
+        Try
+            Printed = Draw("i", "", Height:=2.5D)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Before
+        End Try
+
+        Assert.Contains(Insert("TEXT", "I", "-0.3335", "0.5"), Printed)
+        Assert.Contains("TRANSFORM SCALEVALUE 2.5" & vbLf, Printed)
+    End Sub
+
     <Fact>
     Public Sub ASecondDrawNamesThePatternText_1()
         Dim Printed As String = Draw("A", "1", Draws:=2)
