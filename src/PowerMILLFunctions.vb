@@ -20,7 +20,7 @@ Module PowerMILLFunctions
     Public Sub InsetFileIntoPattern(pmill As Object, FrmName As Form, PatternName As String, FileChar As String, xOffset As Double, yOffset As Double)
         Dim strFileName As String = Application.StartupPath & "\Library\" & FileChar & ".dgk"
         ' This only warns; execution continues.
-        If System.IO.File.Exists(strFileName) = False Then MsgBox("Error: File not found in library '" + FileChar + ".dgk")
+        If FileChar <> "" And FileChar <> " " And System.IO.File.Exists(strFileName) = False Then MsgBox("Error: File not found in library '" + FileChar + ".dgk")
         ' Empty or single-space characters insert nothing, so word gaps come only from the
         ' caller's offsets.
         If FileChar <> "" And FileChar <> " " Then
