@@ -19,11 +19,11 @@ Module PowerMILLFunctions
     End Function
     Public Sub InsetFileIntoPattern(pmill As Object, FrmName As Form, PatternName As String, FileChar As String, xOffset As Double, yOffset As Double)
         Dim strFileName As String = Application.StartupPath & "\Library\" & FileChar & ".dgk"
-        ' This only warns; execution continues.
-        If FileChar <> "" And FileChar <> " " And System.IO.File.Exists(strFileName) = False Then MsgBox("Error: File not found in library '" + FileChar + ".dgk")
         ' Empty or single-space characters insert nothing, so word gaps come only from the
         ' caller's offsets.
         If FileChar <> "" And FileChar <> " " Then
+            ' This only warns; execution continues.
+            If System.IO.File.Exists(strFileName) = False Then MsgBox("Error: File not found in library '" + FileChar + ".dgk")
             pmill.DoCommand("EDIT PATTERN '" & PatternName & "' INSERT FILE" & vbCrLf & Chr(34) & strFileName & Chr(34) &
                             vbCrLf & "TRANSFORM RESET" & vbCrLf & "TRANSFORM MOVEX " & xOffset.ToString(Globalization.CultureInfo.InvariantCulture) &
                             vbCrLf & "TRANSFORM MOVEY " & yOffset.ToString(Globalization.CultureInfo.InvariantCulture) &
