@@ -1,7 +1,7 @@
 Module Alphabet
     ' Returns the name of the character's outline file in Library, without ".dgk". Lower case
     ' uses the capitals' outlines; a character the library lacks gives its own text, so that
-    ' InsetFileIntoPattern warns about it.
+    ' InsertFileIntoPattern warns about it.
     Public Function GetFileChar(ByVal Character As Char) As String
         If Char.IsLetter(Character) Then Return Char.ToUpperInvariant(Character)
         Select Case Character

@@ -110,14 +110,14 @@ Public Class Form1
             CharFileName = GetFileChar(charText1(charText1.Length - 1 - i)) ' Get filename for char from alphabet module
             ' A blank file name places nothing, but its slot still advances X because X comes from
             ' the index.
-            If (CharFileName <> "") And (CharFileName <> " ") Then InsetFileIntoPattern(pmill, Me, TextName, CharFileName, X, Z)
+            If (CharFileName <> "") And (CharFileName <> " ") Then InsertFileIntoPattern(pmill, Me, TextName, CharFileName, X, Z)
         Next
         ' Run through Text2 and add to pattern
         For i = 0 To charText2.Length - 1
             Dim CharFileName As String
             Dim X = XShift + 1 * (charText2.Length - 1 - i) : Dim Z = Z2
             CharFileName = GetFileChar(charText2(charText2.Length - 1 - i)) ' Get filename for char from alphabet module
-            If (CharFileName <> "") And (CharFileName <> " ") Then InsetFileIntoPattern(pmill, Me, TextName, CharFileName, X, Z)
+            If (CharFileName <> "") And (CharFileName <> " ") Then InsertFileIntoPattern(pmill, Me, TextName, CharFileName, X, Z)
         Next
 
         ' Scaling comes last, so character units become CharHeight each.

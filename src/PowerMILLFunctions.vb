@@ -17,7 +17,7 @@ Module PowerMILLFunctions
             GetActiveWorkplane = strLine.Substring(iLoc + 3, iLoc2 - iLoc - 3)
         End If
     End Function
-    Public Sub InsetFileIntoPattern(pmill As Object, FrmName As Form, PatternName As String, FileChar As String, xOffset As Double, yOffset As Double)
+    Public Sub InsertFileIntoPattern(pmill As Object, FrmName As Form, PatternName As String, FileChar As String, xOffset As Double, yOffset As Double)
         Dim strFileName As String = Application.StartupPath & "\Library\" & FileChar & ".dgk"
         ' Empty or single-space characters insert nothing, so word gaps come only from the
         ' caller's offsets.
