@@ -41,44 +41,44 @@ Public Class Form1
         ' Width of the longer line in character units, e.g. five characters give 4 * 1 + 0.667 =
         ' 4.667.
         Dim TextWidth As Double = Math.Max((charText1.Length() - 1) * Kerning + Boldness, (charText2.Length() - 1) * Kerning + Boldness)
-        Dim XShift, YShift, Z1, Z2 As Double
+        Dim XShift, Y1, Y2 As Double
         ' If no button is checked, both shifts stay 0.
         If TL.Checked = True Then
             XShift = 0
-            Z1 = -1 : Z2 = -1 * (TextBoxHeight + 2)
+            Y1 = -1 : Y2 = -1 * (TextBoxHeight + 2)
         End If
         If ML.Checked = True Then
             XShift = 0
-            ' With spacing 1, line one sits at Z 0.5 and line two at Z -1.5.
-            Z1 = 1 * TextBoxHeight / 2 : Z2 = -1 - Z1
+            ' With spacing 1, line one sits at Y 0.5 and line two at Y -1.5.
+            Y1 = 1 * TextBoxHeight / 2 : Y2 = -1 - Y1
         End If
         If BL.Checked = True Then
             XShift = 0
-            Z1 = 1 * (TextBoxHeight + 1) : Z2 = 0
+            Y1 = 1 * (TextBoxHeight + 1) : Y2 = 0
         End If
         If TC.Checked = True Then
             XShift = -TextWidth / 2
-            Z1 = -1 : Z2 = -1 * (TextBoxHeight + 2)
+            Y1 = -1 : Y2 = -1 * (TextBoxHeight + 2)
         End If
         If MC.Checked = True Then
             XShift = -TextWidth / 2
-            Z1 = +1 * TextBoxHeight / 2 : Z2 = -1 - Z1
+            Y1 = +1 * TextBoxHeight / 2 : Y2 = -1 - Y1
         End If
         If BC.Checked = True Then
             XShift = -TextWidth / 2
-            Z1 = 1 * (TextBoxHeight + 1) : Z2 = 0
+            Y1 = 1 * (TextBoxHeight + 1) : Y2 = 0
         End If
         If TR.Checked = True Then
             XShift = -TextWidth
-            Z1 = -1 : Z2 = -1 * (TextBoxHeight + 2)
+            Y1 = -1 : Y2 = -1 * (TextBoxHeight + 2)
         End If
         If MR.Checked = True Then
             XShift = -TextWidth
-            Z1 = +1 * TextBoxHeight / 2 : Z2 = -1 - Z1
+            Y1 = +1 * TextBoxHeight / 2 : Y2 = -1 - Y1
         End If
         If BR.Checked = True Then
             XShift = -TextWidth
-            Z1 = 1 * (TextBoxHeight + 1) : Z2 = 0
+            Y1 = 1 * (TextBoxHeight + 1) : Y2 = 0
         End If
 
 
@@ -106,18 +106,18 @@ Public Class Form1
             Dim CharFileName As String
             ' Characters are placed from the last one backwards, one unit apart, so for "AB" with
             ' XShift 0, A sits at X 0 and B at X 1.
-            Dim X = XShift + 1 * (charText1.Length - 1 - i) : Dim Z = Z1
+            Dim X = XShift + 1 * (charText1.Length - 1 - i) : Dim Y = Y1
             CharFileName = GetFileChar(charText1(charText1.Length - 1 - i)) ' Get filename for char from alphabet module
             ' A blank file name places nothing, but its slot still advances X because X comes from
             ' the index.
-            If (CharFileName <> "") And (CharFileName <> " ") Then InsertFileIntoPattern(pmill, Me, TextName, CharFileName, X, Z)
+            If (CharFileName <> "") And (CharFileName <> " ") Then InsertFileIntoPattern(pmill, Me, TextName, CharFileName, X, Y)
         Next
         ' Run through Text2 and add to pattern
         For i = 0 To charText2.Length - 1
             Dim CharFileName As String
-            Dim X = XShift + 1 * (charText2.Length - 1 - i) : Dim Z = Z2
+            Dim X = XShift + 1 * (charText2.Length - 1 - i) : Dim Y = Y2
             CharFileName = GetFileChar(charText2(charText2.Length - 1 - i)) ' Get filename for char from alphabet module
-            If (CharFileName <> "") And (CharFileName <> " ") Then InsertFileIntoPattern(pmill, Me, TextName, CharFileName, X, Z)
+            If (CharFileName <> "") And (CharFileName <> " ") Then InsertFileIntoPattern(pmill, Me, TextName, CharFileName, X, Y)
         Next
 
         ' Scaling comes last, so character units become CharHeight each.
