@@ -91,12 +91,11 @@ Public Class Form1
         Dim TextName As String = "TEXT"
         Dim FoundText As Integer = 0
         Dim PatternIndex As Integer = 1
-        Dim Pname As String
         ' Picks the first name not found in the printed pattern list: TEXT, then TEXT_1, TEXT_2
         ' and so on. The match is by substring, so if TEXT and TEXT_1 exist the result is TEXT_2.
         While FoundText <> -1
             FoundText = ExistingPatterns.IndexOf(TextName)
-            If FoundText <> -1 Then Pname = CStr(PatternIndex) : TextName = "TEXT_" & Pname : PatternIndex = PatternIndex + 1
+            If FoundText <> -1 Then TextName = "TEXT_" & PatternIndex : PatternIndex = PatternIndex + 1
         End While
         pmill.DoCommand("TRANSFORM RESET" & vbNewLine & _
         "CREATE PATTERN '" & TextName & "'" & vbNewLine & _
@@ -106,18 +105,18 @@ Public Class Form1
             Dim CharFileName As String
             ' Characters are placed from the last one backwards, one unit apart, so for "AB" with
             ' XShift 0, A sits at X 0 and B at X 1.
-            Dim X = XShift + 1 * (charText1.Length - 1 - i) : Dim Y = Y1
+            Dim X = XShift + Kerning * (charText1.Length - 1 - i)
             CharFileName = GetFileChar(charText1(charText1.Length - 1 - i)) ' Get filename for char from alphabet module
             ' A blank file name places nothing, but its slot still advances X because X comes from
             ' the index.
-            If (CharFileName <> "") And (CharFileName <> " ") Then InsertFileIntoPattern(pmill, Me, TextName, CharFileName, X, Y)
+            If (CharFileName <> "") And (CharFileName <> " ") Then InsertFileIntoPattern(pmill, Me, TextName, CharFileName, X, Y1)
         Next
         ' Run through Text2 and add to pattern
         For i = 0 To charText2.Length - 1
             Dim CharFileName As String
-            Dim X = XShift + 1 * (charText2.Length - 1 - i) : Dim Y = Y2
+            Dim X = XShift + Kerning * (charText2.Length - 1 - i)
             CharFileName = GetFileChar(charText2(charText2.Length - 1 - i)) ' Get filename for char from alphabet module
-            If (CharFileName <> "") And (CharFileName <> " ") Then InsertFileIntoPattern(pmill, Me, TextName, CharFileName, X, Y)
+            If (CharFileName <> "") And (CharFileName <> " ") Then InsertFileIntoPattern(pmill, Me, TextName, CharFileName, X, Y2)
         Next
 
         ' Scaling comes last, so character units become CharHeight each.
