@@ -15,7 +15,7 @@ Public Class Form1
         'This bit will find PowerMILL if already running.
         Try
             pmill = GetObject(, "PMILL.Document")
-        Catch Exception As Exception
+        Catch ex As Exception
             MessageBox.Show("PowerMILL must be running for this application to start.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End
         End Try
